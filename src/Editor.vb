@@ -21,12 +21,29 @@ Public Class Editor
 #End Region
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
-        ' Hidden rather than closed, so the text is kept for the next time the window is shown.
+        ' The text becomes the map's script, which the next Open Editor shows.
+        Map.TransmuteScript = rtb.Text
         Me.Hide()
     End Sub
 
     Private Sub MenuItem2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem2.Click
+        ' Selects the next occurrence after the selection.
+        Dim sFind As String = InputBox("Find what:", "Find")
+        If sFind = "" Then Exit Sub
+        rtb.Find(sFind, rtb.SelectionStart + rtb.SelectionLength, RichTextBoxFinds.None)
+        rtb.Focus()
+    End Sub
 
+    Private Sub MenuItem3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem3.Click
+        rtb.Copy()
+    End Sub
+
+    Private Sub MenuItem4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem4.Click
+        rtb.Cut()
+    End Sub
+
+    Private Sub MenuItem5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem5.Click
+        rtb.Paste()
     End Sub
 
     ''' <summary>

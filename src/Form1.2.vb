@@ -67,14 +67,14 @@ Partial Public Class Form1
 
     Sub Initialize()
         'load toolbar images
-        toolPen.Image = Image.FromFile(Application.StartupPath & "\GFX\pen.jpg")
-        toolFill.Image = Image.FromFile(Application.StartupPath & "\GFX\fill.jpg")
-        toolEraser.Image = Image.FromFile(Application.StartupPath & "\GFX\eraser.jpg")
-        toolClip.Image = Image.FromFile(Application.StartupPath & "\GFX\exit.jpg")
+        toolPen.Image = Image.FromFile(Application.StartupPath & "/GFX/pen.jpg")
+        toolFill.Image = Image.FromFile(Application.StartupPath & "/GFX/fill.jpg")
+        toolEraser.Image = Image.FromFile(Application.StartupPath & "/GFX/eraser.jpg")
+        toolClip.Image = Image.FromFile(Application.StartupPath & "/GFX/exit.jpg")
 
-        rG.Image = Image.FromFile(Application.StartupPath & "\GFX\ground.jpg")
-        r1.Image = Image.FromFile(Application.StartupPath & "\GFX\detail.jpg")
-        r2.Image = Image.FromFile(Application.StartupPath & "\GFX\layer1.jpg")
+        rG.Image = Image.FromFile(Application.StartupPath & "/GFX/ground.jpg")
+        r1.Image = Image.FromFile(Application.StartupPath & "/GFX/detail.jpg")
+        r2.Image = Image.FromFile(Application.StartupPath & "/GFX/layer1.jpg")
 
         Dim TilesetName As String = Map.Tileset(cbTileset.SelectedIndex).Filename                                                   'Set the Tileset Filename
         ' Drops the last four characters of the filename, so it needs a dot plus a three-letter
@@ -82,8 +82,8 @@ Partial Public Class Form1
         ' makes Mid throw.
         Dim TilesetNameT As String = Mid(Map.Tileset(cbTileset.SelectedIndex).Filename, 1, Len(Map.Tileset(cbTileset.SelectedIndex).Filename) - 4) & "-t.png" 'Sets the File extension to be added to the Tilename of a transparent Tileset
 
-        Map.bmpTiles = Image.FromFile(Application.StartupPath & "\GFX\" & TilesetName)                                                 'Set the Tileset Image
-        Map.bmpTilesT = Image.FromFile(Application.StartupPath & "\GFX\" & TilesetNameT)                                               'Set the Tileset_t Image
+        Map.bmpTiles = Image.FromFile(Application.StartupPath & "/GFX/" & TilesetName)                                                 'Set the Tileset Image
+        Map.bmpTilesT = Image.FromFile(Application.StartupPath & "/GFX/" & TilesetNameT)                                               'Set the Tileset_t Image
 
         'init bitmaps
         Map.bmpMiniMap = New Bitmap(256, 192)

@@ -438,6 +438,91 @@ Partial Public Class Form1
 
     End Sub
 
+    '***************************************************************************************
+    ' Pen
+    '***************************************************************************************
+    Private Sub ButtonClick(ByVal e As System.Windows.Forms.MouseEventArgs)
+
+        ' The left button paints the left tile, the right button the right tile, over a
+        ' brushSize square from the cell, clipped to the 32 x 24 map.
+        If e.Button <> Windows.Forms.MouseButtons.Left AndAlso e.Button <> Windows.Forms.MouseButtons.Right Then Exit Sub
+
+        For x As Int32 = mapX To Math.Min(mapX + brushSize - 1, 31)
+            For y As Int32 = mapY To Math.Min(mapY + brushSize - 1, 23)
+                PenTile(x, y, e)
+            Next
+        Next
+
+    End Sub
+
+    '***************************************************************************************
+    ' Fill
+    '***************************************************************************************
+    Private Sub FillClick(ByVal e As System.Windows.Forms.MouseEventArgs)
+
+        If e.Button <> Windows.Forms.MouseButtons.Left AndAlso e.Button <> Windows.Forms.MouseButtons.Right Then Exit Sub
+
+        Dim layer(,) As Map_Info = PenLayer()
+        Dim sOld As String = layer(mapX, mapY).num
+        'region already holds the chosen tile
+        If sOld = PenNum(e) Then Exit Sub
+
+        ' Every cell joined side by side to the clicked one through cells of its value is
+        ' marked once and painted as the pen does.
+        Dim cells(31, 23) As FillInfo
+        Dim todo As New Stack(Of Point)
+        todo.Push(New Point(mapX, mapY))
+        While todo.Count > 0
+            Dim p As Point = todo.Pop()
+            If p.X >= 0 AndAlso p.X <= 31 AndAlso p.Y >= 0 AndAlso p.Y <= 23 AndAlso Not cells(p.X, p.Y).bFill AndAlso layer(p.X, p.Y).num = sOld Then
+                cells(p.X, p.Y).bFill = True
+                PenTile(p.X, p.Y, e)
+                todo.Push(New Point(p.X + 1, p.Y))
+                todo.Push(New Point(p.X - 1, p.Y))
+                todo.Push(New Point(p.X, p.Y + 1))
+                todo.Push(New Point(p.X, p.Y - 1))
+            End If
+        End While
+
+    End Sub
+
+    ' The chosen layer's cells, as bGround / bLayer1 / bLayer2 name it.
+    Private Function PenLayer() As Map_Info(,)
+        If bLayer1 Then Return iLayer1
+        If bLayer2 Then Return iLayer2
+        Return iMap
+    End Function
+
+    ' The value a tool stores: the tile's 5-digit number, or the "A" label of a picked animation.
+    Private Function PenNum(ByVal e As System.Windows.Forms.MouseEventArgs) As String
+        If e.Button = Windows.Forms.MouseButtons.Right Then Return ResizeStr(rnum.Text)
+        Return ResizeStr(lnum.Text)
+    End Function
+
+    Private Sub PenTile(ByVal x As Int32, ByVal y As Int32, ByVal e As System.Windows.Forms.MouseEventArgs)
+
+        Dim bmpUse As Bitmap = bmplTileUse
+        If e.Button = Windows.Forms.MouseButtons.Right Then bmpUse = bmprTileuse
+
+        'set bitmap data and tileset of the chosen layer
+        PenLayer()(x, y).num = PenNum(e)
+        Dim mm As Graphics = bMM
+        If bLayer1 Then
+            iMapTileset1(x, y) = cbTileset.SelectedIndex
+            mm = bMM1
+        ElseIf bLayer2 Then
+            iMapTileset2(x, y) = cbTileset.SelectedIndex
+            mm = bMM2
+        Else
+            iMapTileset(x, y) = cbTileset.SelectedIndex
+        End If
+
+        'draw the tile on the map and on that layer's minimap
+        bb.DrawImage(bmpUse, (x * szTile), (y * szTile), New Rectangle(0, 0, szTile, szTile), GraphicsUnit.Pixel)
+        mm.DrawImage(bmpUse, New Rectangle((x * 8), (y * 8), 8, 8), New Rectangle(0, 0, 32, 32), GraphicsUnit.Pixel)
+
+    End Sub
+
     '****************************************************************************************************
     ' Timer1
     '   use timer to update selections

@@ -184,10 +184,11 @@ Partial Public Class Form1
         MsgBox("Saved")
     End Sub
     Private Sub MenuItem4_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles MenuItem4.Click
-        ' A fresh Form1 gives an empty map; this form is disposed afterwards.
+        ' A fresh Form1 gives an empty map; this form is disposed first, as the new one's Load
+        ' never returns.
         Dim fm As New Form1
-        fm.Show()
         Me.Dispose()
+        fm.Show()
     End Sub
     Private Sub MenuItem5_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles MenuItem5.Click
         [oF].ShowDialog()
@@ -199,12 +200,8 @@ Partial Public Class Form1
             ' The last 4 characters are replaced, which assumes a 4-character extension such as
             ' ".map". The map is already loaded if this file is missing and "Open failed" is
             ' shown.
-            FileOpen(1, Mid([oF].FileName, 1, Len([oF].FileName) - 4) & ".trn", OpenMode.Input)
-            Do Until EOF(1)
-                ' LineInput drops line endings, so each one is added back.
-                Map.TransmuteScript = Map.TransmuteScript & LineInput(1) & vbNewLine
-            Loop
-            FileClose(1)
+            ' The script is read whole, as Save printed it.
+            Map.TransmuteScript = IO.File.ReadAllText(Mid([oF].FileName, 1, Len([oF].FileName) - 4) & ".trn", System.Text.Encoding.Default)
         Catch e1 As Exception
             MsgBox("Open failed")
         End Try
@@ -319,9 +316,11 @@ Partial Public Class Form1
             pb.Visible = False
             Map.g.DrawImage(Map.bmpBB, New Rectangle(0 + Map.Offset, 0, 1024, 768), New Rectangle(0, 0, 1024, 768), GraphicsUnit.Pixel)
             Map.bNoEvents = False
+            tMapName.Text = Map.mapName
             Me.Text = "Transmute"
             Exit Sub
         Catch ex As Exception
+            Map.bNoEvents = False
             MsgBox("Open map failed" + vbNewLine + CStr(n) + vbNewLine + ex.ToString)
         End Try
     End Sub

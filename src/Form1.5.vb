@@ -40,7 +40,7 @@ Partial Public Class Form1
         ' Rewrites the list with the header lowered by one and the selected entry left out, then
         ' reloads it the same way as when adding.
         Print(1, (AnimTot - 1) & vbCrLf)
-        For z As Integer = 0 To AnimTot - 1
+        For z As Integer = 0 To AnimTot
             If z <> cbAnimList.SelectedIndex Then
                 Print(1, z & "|" & AnimList(z).f1 & "|" & AnimList(z).f2 & "|" & AnimList(z).f3 & "|" & AnimList(z).f4 & vbCrLf)
             End If
@@ -178,8 +178,8 @@ Partial Public Class Form1
         ' The last four characters are dropped for the companion image, so "grass.png" becomes
         ' "grass-t.png". A name shorter than four characters makes Mid throw.
         Dim newfilenameT As String = Mid$(Tileset(cbTileset.SelectedIndex).Filename, 1, Len(Tileset(cbTileset.SelectedIndex).Filename) - 4) & "-t.png"
-        bmpTiles = CType(Image.FromFile(Application.StartupPath & "\GFX\" & newfilename), Bitmap)
-        bmpTilesT = CType(Image.FromFile(Application.StartupPath & "\GFX\" & newfilenameT), Bitmap)
+        bmpTiles = CType(Image.FromFile(Application.StartupPath & "/GFX/" & newfilename), Bitmap)
+        bmpTilesT = CType(Image.FromFile(Application.StartupPath & "/GFX/" & newfilenameT), Bitmap)
     End Sub
 
 #Region "Form Lovin"

@@ -9,8 +9,8 @@ Public Class frmAbout
 
     Private Sub frmAbout_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' Both logos come from the GFX folder; if either file is missing, the constructor throws.
-        pLogo1.Image = New Bitmap(Application.StartupPath & "\GFX\logo3.jpg")
-        pLogo2.Image = New Bitmap(Application.StartupPath & "\GFX\logo.jpg")
+        pLogo1.Image = New Bitmap(Application.StartupPath & "/GFX/logo3.jpg")
+        pLogo2.Image = New Bitmap(Application.StartupPath & "/GFX/logo.jpg")
     End Sub
 
     Private Sub LinkLabel1_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkLabel1.LinkClicked
