@@ -402,6 +402,7 @@ Partial Public Class Form1
         For col = 0 To 23
             For row = 0 To 31
                 Map.iMap(row, col).num = "00000"
+                Map.iMap(row, col).clip = False
             Next
         Next
 

@@ -46,10 +46,17 @@ Public Module Harness
         Using bmp As New Bitmap(1024, 1024)
             For n = 0 To 1023
                 Using g = Graphics.FromImage(bmp)
-                    g.FillRectangle(New SolidBrush(TileColour(n)), (n Mod 32) * 32, (n \ 32) * 32, 32, 32)
+                    g.FillRectangle(New SolidBrush(Color.FromArgb(TileColour(n))), (n Mod 32) * 32, (n \ 32) * 32, 32, 32)
                 End Using
             Next
             bmp.Save(Dir & "/GFX/Tiles.png")
+        End Using
+        Using bmp As New Bitmap(1024, 1024)
+            For n = 0 To 1023
+                Using g = Graphics.FromImage(bmp)
+                    g.FillRectangle(New SolidBrush(Color.FromArgb(TileColour(n, True))), (n Mod 32) * 32, (n \ 32) * 32, 32, 32)
+                End Using
+            Next
             bmp.Save(Dir & "/GFX/Tiles-t.png")
         End Using
         File.WriteAllText(Dir & "/anim.lst", "0" & vbCrLf & "0|0|0|0|0" & vbCrLf)
@@ -64,8 +71,29 @@ Public Module Harness
         Return f
     End Function
 
-    Public Function TileColour(ByVal n As Integer) As Color
-        Return Color.FromArgb(255, (n Mod 32) * 8, (n \ 32) * 8, 200)
+    ' Tile n's colour in the test tileset, or in its transparent twin.
+    Public Function TileColour(ByVal n As Integer, Optional ByVal twin As Boolean = False) As Integer
+        Return Color.FromArgb(255, (n Mod 32) * 8, (n \ 32) * 8, If(twin, 100, 200)).ToArgb()
+    End Function
+
+    ' Clicks tile n in the tileset with the button.
+    Public Sub Pick(ByVal f As TestForm, ByVal n As Integer, ByVal b As MouseButtons)
+        Raise(f.pTiles, "OnMouseDown", New MouseEventArgs(b, 1, (n Mod 32) * 32 + 5, (n \ 32) * 32 + 5, 0))
+    End Sub
+
+    Public Function Pixel(ByVal bmp As Bitmap, ByVal x As Integer, ByVal y As Integer) As Integer
+        Return bmp.GetPixel(x, y).ToArgb()
+    End Function
+
+    Public Function TempDir() As String
+        Dim d = Path.Combine(Path.GetTempPath(), "transmute-" & Guid.NewGuid().ToString("N"))
+        Directory.CreateDirectory(d)
+        Return d
+    End Function
+
+    ' The form of the given type that is open now, e.g. a dialog an event opened.
+    Public Function OpenForm(Of T As Form)() As T
+        Return Application.OpenForms.OfType(Of T)().Last()
     End Function
 
     ' Runs act and answers each modal window it opens: a file dialog and an input box are

@@ -12,8 +12,8 @@ Public Class StartTests
         Assert.Equal(0, Map.AnimTot)
         Assert.Equal(1, f.cbAnimList.Items.Count)
         ' ground tile 0 is drawn on the map and the minimap
-        Assert.Equal(TileColour(0).ToArgb(), Map.bmpBB.GetPixel(31 * 32 + 5, 23 * 32 + 5).ToArgb())
-        Assert.Equal(TileColour(0).ToArgb(), Map.bmpMiniMap.GetPixel(31 * 8 + 2, 23 * 8 + 2).ToArgb())
+        Assert.Equal(TileColour(0), Pixel(Map.bmpBB, 31 * 32 + 5, 23 * 32 + 5))
+        Assert.Equal(TileColour(0), Pixel(Map.bmpMiniMap, 31 * 8 + 2, 23 * 8 + 2))
     End Sub
 
 End Class
