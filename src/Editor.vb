@@ -30,7 +30,8 @@ Public Class Editor
         ' Selects the next occurrence after the selection.
         Dim sFind As String = InputBox("Find what:", "Find")
         If sFind = "" Then Exit Sub
-        rtb.Find(sFind, rtb.SelectionStart + rtb.SelectionLength, RichTextBoxFinds.None)
+        Dim n As Integer = rtb.Find(sFind, rtb.SelectionStart + rtb.SelectionLength, RichTextBoxFinds.None)
+        If n >= 0 Then rtb.Select(n, Len(sFind))
         rtb.Focus()
     End Sub
 

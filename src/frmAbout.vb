@@ -14,7 +14,12 @@ Public Class frmAbout
     End Sub
 
     Private Sub LinkLabel1_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkLabel1.LinkClicked
-        ' Opens the link with the shell's default handler for the address.
-        Process.Start("http://www.studio.example/EE/")
+        ' Opens the link with the shell's default handler for the address; where the shell has
+        ' none (Mono on Linux), with the desktop's xdg-open.
+        Try
+            Process.Start("http://www.studio.example/EE/")
+        Catch ex As System.ComponentModel.Win32Exception
+            Process.Start("xdg-open", "http://www.studio.example/EE/")
+        End Try
     End Sub
 End Class

@@ -36,7 +36,7 @@ Public Module Harness
     End Sub
 
     ' What Form1_Load runs before MainLoop, on a tileset whose every tile has its own colour.
-    Public Function Start() As TestForm
+    Public Function Start(Optional ByVal anim As String = "0" & vbCrLf & "0|0|0|0|0" & vbCrLf) As TestForm
         Dim bin = AppDomain.CurrentDomain.BaseDirectory
         Directory.CreateDirectory(Dir & "/GFX")
         For Each name In Directory.GetFiles(bin & "/GFX")
@@ -59,7 +59,7 @@ Public Module Harness
             Next
             bmp.Save(Dir & "/GFX/Tiles-t.png")
         End Using
-        File.WriteAllText(Dir & "/anim.lst", "0" & vbCrLf & "0|0|0|0|0" & vbCrLf)
+        File.WriteAllText(Dir & "/anim.lst", anim)
         Map.AnimTot = 256 : Map.bNoEvents = False : Map.bLoadmap = False : Map.bShowDialog = False : Map.bAnim = False
         Map.TransmuteScript = "<Transmute>" & vbCrLf & "</Transmute>"
         Dim f As New TestForm
