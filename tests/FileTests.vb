@@ -128,13 +128,17 @@ Public Class FileTests
         Dim bin = AppDomain.CurrentDomain.BaseDirectory
         Dim p = Process.Start(New ProcessStartInfo("mono", """" & bin & "/Transmute.exe""") With {.UseShellExecute = False})
         Try
-            Dim w = Xdotool("search --sync --name ^Transmute$").Split({vbLf}, StringSplitOptions.RemoveEmptyEntries)(0)
-            Threading.Thread.Sleep(3000)
-            ' File, then Exit, the fourth item of its menu
-            Xdotool("mousemove --window " & w & " 14 9 click 1")
-            Threading.Thread.Sleep(1000)
-            Xdotool("mousemove --window " & w & " 23 86 click 1")
-            Assert.True(p.WaitForExit(20000))
+            Dim w = Xdotool("search --sync --onlyvisible --name ^Transmute$").Split({vbLf}, StringSplitOptions.RemoveEmptyEntries)(0)
+            ' File, then Exit, the fourth item of its menu; a click can be lost while the window
+            ' takes focus, so the pair is tried again
+            For i = 1 To 10
+                Threading.Thread.Sleep(1000)
+                Xdotool("mousemove --window " & w & " 14 9 click 1")
+                Threading.Thread.Sleep(1000)
+                Xdotool("mousemove --window " & w & " 23 86 click 1")
+                If p.WaitForExit(2000) Then Exit For
+            Next
+            Assert.True(p.HasExited)
         Finally
             If Not p.HasExited Then p.Kill()
         End Try

@@ -20,6 +20,7 @@ Public Module Harness
     ' Form1 reads its data from Application.StartupPath, which under the test host is the host's
     ' own folder; Start copies the shipped data there from the test output.
     Public ReadOnly Dir As String = Application.StartupPath
+    Private last As TestForm
 
     ' Raises a component's protected OnXxx, e.g. Raise(pTiles, "OnMouseDown", e).
     Public Sub Raise(ByVal target As Object, ByVal name As String, ByVal e As EventArgs)
@@ -62,7 +63,10 @@ Public Module Harness
         File.WriteAllText(Dir & "/anim.lst", anim)
         Map.AnimTot = 256 : Map.bNoEvents = False : Map.bLoadmap = False : Map.bShowDialog = False : Map.bAnim = False
         Map.TransmuteScript = "<Transmute>" & vbCrLf & "</Transmute>"
+        ' The last test's form goes, so that its Timer1 sets no flags from its own buttons.
+        If last IsNot Nothing Then last.Dispose()
         Dim f As New TestForm
+        last = f
         f.szTile = 32
         f.LoadTilesetList()
         f.Initialize()
