@@ -44,22 +44,14 @@ Public Module Harness
             File.Copy(name, Dir & "/GFX/" & Path.GetFileName(name), True)
         Next
         File.Copy(bin & "/Tileset.lst", Dir & "/Tileset.lst", True)
-        Using bmp As New Bitmap(1024, 1024)
-            For n = 0 To 1023
-                Using g = Graphics.FromImage(bmp)
-                    g.FillRectangle(New SolidBrush(Color.FromArgb(TileColour(n))), (n Mod 32) * 32, (n \ 32) * 32, 32, 32)
-                End Using
-            Next
-            bmp.Save(Dir & "/GFX/Tiles.png")
-        End Using
-        Using bmp As New Bitmap(1024, 1024)
-            For n = 0 To 1023
-                Using g = Graphics.FromImage(bmp)
-                    g.FillRectangle(New SolidBrush(Color.FromArgb(TileColour(n, True))), (n Mod 32) * 32, (n \ 32) * 32, 32, 32)
-                End Using
-            Next
-            bmp.Save(Dir & "/GFX/Tiles-t.png")
-        End Using
+        For Each twin In {False, True}
+            Using bmp As New Bitmap(1024, 1024), g = Graphics.FromImage(bmp)
+                For n = 0 To 1023
+                    g.FillRectangle(New SolidBrush(Color.FromArgb(TileColour(n, twin))), (n Mod 32) * 32, (n \ 32) * 32, 32, 32)
+                Next
+                bmp.Save(Dir & If(twin, "/GFX/Tiles-t.png", "/GFX/Tiles.png"))
+            End Using
+        Next
         File.WriteAllText(Dir & "/anim.lst", anim)
         Map.AnimTot = 256 : Map.bNoEvents = False : Map.bLoadmap = False : Map.bShowDialog = False : Map.bAnim = False
         Map.TransmuteScript = "<Transmute>" & vbCrLf & "</Transmute>"
