@@ -53,12 +53,14 @@ Public Class Editor
     ''' </summary>
     Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick
 
-        ' When the box is empty the panel is not rewritten, so it keeps the last count shown.
+        p1.Text = "Character count: " & Len(rtb.Text)
+        ' An empty box has nothing to colour.
         If Len(rtb.Text) = 0 Then Exit Sub
 
-        p1.Text = "Character count: " & Len(rtb.Text)
         If bSyntax = True Then
             Dim n As Integer
+            ' The pass moves the selection, so it is put back afterwards.
+            Dim nSelStart As Integer = rtb.SelectionStart, nSelLen As Integer = rtb.SelectionLength
             ' Mid is 1-based while SelectionStart is 0-based, hence n - 1 throughout.
             For n = 1 To Len(rtb.Text)
                 ' Keywords match in any case and are rewritten in the casing shown. Each
@@ -173,7 +175,7 @@ Public Class Editor
                     rtb.SelectionColor = Color.Black
                 End If
             Next
-            rtb.SelectionStart = Len(rtb.Text)
+            rtb.Select(nSelStart, nSelLen)
             bSyntax = False
         End If
     End Sub

@@ -162,8 +162,8 @@ Partial Public Class Form1
         Map.Anim.DrawImage(Map.bmpAnim, 0, 0)
 
         If Map.bDirty Or Map.bTileDirty Then
-            'Tile from image map (map scroll)
-            Map.gTiles.DrawImage(Map.bmpBB_Tile, New Rectangle(tX, tY, 1024, 1024), New Rectangle(0, 0, 1024, 1024), GraphicsUnit.Pixel)
+            'Tile from image map (map scroll), which already holds the tileset shifted by tX, tY
+            Map.gTiles.DrawImage(Map.bmpBB_Tile, New Rectangle(0, 0, 1024, 1024), New Rectangle(0, 0, 1024, 1024), GraphicsUnit.Pixel)
             Map.bTileDirty = False
         End If
 
@@ -224,13 +224,15 @@ Partial Public Class Form1
         End Select
         ' mX and mY hold tile centres (tile origin + 16), so subtracting 16 frames the whole 32 x
         ' 32 tile.
-        Map.gTiles.DrawRectangle(New Pen(c), mX - 16, mY - 16, 32, 32)
+        Dim pCursor As New Pen(c)
+        Map.gTiles.DrawRectangle(pCursor, mX - 16, mY - 16, 32, 32)
+        pCursor.Dispose()
     End Sub
 
     ''' <summary>
     ''' This loop runs inside the Load handler, so Load does not return until an exception ends it.
     ''' Each pass either renders or pumps window messages, never both, depending on Map.bNoEvents.
-    ''' Any exception leaves the loop silently.
+    ''' Any exception leaves the loop and is shown.
     ''' </summary>
     Sub MainLoop()
         Try
@@ -242,7 +244,7 @@ Partial Public Class Form1
                 If Map.bNoEvents = False Then Application.DoEvents()
             End While
         Catch ex As Exception
-
+            MsgBox("Main loop failed" & vbCrLf & ex.ToString)
         End Try
     End Sub
 
@@ -252,12 +254,14 @@ Partial Public Class Form1
         If Map.bGrid Then
             ' 33 vertical and 25 horizontal lines close all four edges of the 32 x 24 grid. Alpha
             ' 10 keeps the lines faint.
+            Dim pGrid As New Pen(System.Drawing.Color.FromArgb(10, 0, 0, 0))
             For i = 0 To 32
-                bbGrid.DrawLine(New Pen(System.Drawing.Color.FromArgb(10, 0, 0, 0)), i * szTile, 0, i * szTile, 768)
+                bbGrid.DrawLine(pGrid, i * szTile, 0, i * szTile, 768)
             Next
             For i = 0 To 24
-                bbGrid.DrawLine(New Pen(System.Drawing.Color.FromArgb(10, 0, 0, 0)), 0, i * szTile, 1024, i * szTile)
+                bbGrid.DrawLine(pGrid, 0, i * szTile, 1024, i * szTile)
             Next
+            pGrid.Dispose()
         End If
     End Sub
 
@@ -340,7 +344,7 @@ Partial Public Class Form1
                 mY = Map.iTile(i).y + 16
             End If
             If e.X + hS > Map.iTile(i).x AndAlso e.X + hS < Map.iTile(i).x + 32 AndAlso e.Y + vS > Map.iTile(i).y AndAlso e.Y + vS < Map.iTile(i).y + 32 Then
-                tNum = i + hS / 32 + vS
+                tNum = i
                 ToolTip1.SetToolTip(Me.pTiles, tNum)
             End If
         Next
@@ -351,20 +355,20 @@ Partial Public Class Form1
         Dim i As Integer
         For i = 0 To Map.tileCount - 1
             ' hS and vS are the values cached by the scroll and mouse-move handlers, not read from
-            ' the scroll bars here.
+            ' the scroll bars here. With them added, i is the tile under the pointer.
             If e.X + hS > Map.iTile(i).x AndAlso e.X + hS < Map.iTile(i).x + 32 AndAlso e.Y + vS > Map.iTile(i).y AndAlso e.Y + vS < Map.iTile(i).y + 32 Then
                 If e.Button = Windows.Forms.MouseButtons.Left Then
                     '   if layer 1
                     If rG.Checked = True Then
                         Map.lUse.Clear(Color.Black)
                         Dim lTileNum As Integer
-                        lTileNum = i + hS / 32 + vS
+                        lTileNum = i
                         Map.lSelected = CInt(Map.iTile(lTileNum).Num)
                         lnum.Text = lTileNum
                         Map.lUse.DrawImage(Map.bmpTiles, New Rectangle(0, 0, 32, 32), New Rectangle(Map.iTile(lTileNum).x, Map.iTile(lTileNum).y, 32, 32), GraphicsUnit.Pixel)
                     Else
                         Dim lTileNum As Integer
-                        lTileNum = i + hS / 32 + vS
+                        lTileNum = i
                         Map.lSelected = CInt(Map.iTile(lTileNum).Num)
                         lnum.Text = lTileNum
                         Map.lUse.Clear(Color.FromArgb(1, 0, 0, 0))
@@ -375,14 +379,14 @@ Partial Public Class Form1
                     '   if layer 1
                     If rG.Checked = True Then
                         Dim rTileNum As Integer
-                        rTileNum = i + hS / 32 + vS
+                        rTileNum = i
                         Map.rSelected = CInt(Map.iTile(rTileNum).Num)
                         rnum.Text = rTileNum
                         Map.rUse.Clear(Color.Black)
                         Map.rUse.DrawImage(Map.bmpTiles, New Rectangle(0, 0, 32, 32), New Rectangle(Map.iTile(rTileNum).x, Map.iTile(rTileNum).y, 32, 32), GraphicsUnit.Pixel)
                     Else
                         Dim rTileNum As Integer
-                        rTileNum = i + hS / 32 + vS
+                        rTileNum = i
                         Map.rSelected = CInt(Map.iTile(rTileNum).Num)
                         rnum.Text = rTileNum
                         Map.rUse.Clear(Color.FromArgb(1, 0, 0, 0))

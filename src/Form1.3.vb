@@ -252,9 +252,9 @@ Partial Public Class Form1
         'draw tile cursor
         If bLoadmap Or bShowDialog Then
             ' A blue cursor shows that a load map or dialog placement mode is active.
-            pColor = New Pen(Color.Blue)
+            pColor = Pens.Blue
         Else
-            pColor = New Pen(Color.Red)
+            pColor = Pens.Red
         End If
 
         ' Adding offsetY turns the map column back into a screen column for the cursor.
@@ -306,7 +306,7 @@ Partial Public Class Form1
         lblCoord.Text = "( " & mapX & " , " & mapY & " )"
 
         'draw tile cursor offset
-        g.DrawRectangle(New Pen(Color.Red), ((mapX + offsetY) * szTile), (mapY * szTile), szTile, szTile)
+        g.DrawRectangle(Pens.Red, ((mapX + offsetY) * szTile), (mapY * szTile), szTile, szTile)
 
     End Sub
 
@@ -352,7 +352,7 @@ Partial Public Class Form1
                 iMap(mapX, mapY).clip = True
 
                 'modify bmpMM
-                bb.DrawRectangle(New Pen(Color.Red), (mapX * 32) + 1, (mapY * 32) + 1, 30, 30)
+                bb.DrawRectangle(Pens.Red, (mapX * 32) + 1, (mapY * 32) + 1, 30, 30)
 
             End If
 

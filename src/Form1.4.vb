@@ -98,7 +98,7 @@ Partial Public Class Form1
             For j = 0 To 23
                 For i = 0 To 31
                     Map.lUse.DrawImage(Map.bmpTiles, New Rectangle(0, 0, 32, 32), New Rectangle(Map.iTile(Map.iMap(i, j).num).x, Map.iTile(Map.iMap(i, j).num).y, 32, 32), GraphicsUnit.Pixel)
-                    Map.bb.DrawImage(Map.bmplTileUse, i * szTile, j * szTile, New Rectangle(Map.iTile(Map.iMap(i, j).num).x, Map.iTile(Map.iMap(i, j).num).y, szTile, szTile), GraphicsUnit.Pixel)
+                    Map.bb.DrawImage(Map.bmplTileUse, i * szTile, j * szTile, New Rectangle(0, 0, szTile, szTile), GraphicsUnit.Pixel)
                     pb.Value = pos
                     pos += 1
                     If Map.bNoEvents = False Then Application.DoEvents()
@@ -119,7 +119,7 @@ Partial Public Class Form1
     Private Sub MenuItem3_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles MenuItem3.Click
         Dim i As Integer, j As Integer
         Dim x As Integer
-        sF.ShowDialog()
+        If sF.ShowDialog() <> DialogResult.OK Then Exit Sub
         If sF.FileName = "" Then Exit Sub
         ' ".map" is appended to the chosen name, and the script is written beside it with ".trn".
         FileOpen(1, sF.FileName & ".map", OpenMode.Output)
@@ -191,7 +191,7 @@ Partial Public Class Form1
         fm.Show()
     End Sub
     Private Sub MenuItem5_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles MenuItem5.Click
-        [oF].ShowDialog()
+        If [oF].ShowDialog() <> DialogResult.OK Then Exit Sub
         If [oF].FileName = "" Then Exit Sub
         Try
             LoadMap([oF].FileName)
@@ -320,6 +320,7 @@ Partial Public Class Form1
             Me.Text = "Transmute"
             Exit Sub
         Catch ex As Exception
+            FileClose(1)
             Map.bNoEvents = False
             MsgBox("Open map failed" + vbNewLine + CStr(n) + vbNewLine + ex.ToString)
         End Try

@@ -466,6 +466,7 @@ Partial Public Class Form1
         '
         'cbAnimList
         '
+        Me.cbAnimList.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.cbAnimList.Location = New System.Drawing.Point(48, 32)
         Me.cbAnimList.Name = "cbAnimList"
         Me.cbAnimList.Size = New System.Drawing.Size(144, 21)

@@ -111,14 +111,15 @@ Module Map
             ' lines.
             Dim a(AnimTot) As String
             FileOpen(1, file, OpenMode.Input)
-            ' The first line holds the entry count, and the loop below reads AnimTot + 1 entries,
-            ' 0 to AnimTot inclusive.
+            ' The first line holds the highest index, and the loop below reads AnimTot + 1 entries,
+            ' 0 to AnimTot inclusive, or as many as there are lines.
             AnimTot = LineInput(1)
             While Not EOF(1)
                 a(i) = LineInput(1)
                 i += 1
             End While
             FileClose(1)
+            If AnimTot > i - 1 Then AnimTot = i - 1
             For x = 0 To AnimTot
                 ' Fields are num|f1|f2|f3|f4, each converted to Integer. For example, "5|1|2|3|4"
                 ' gives num 5 and f1 to f4 as 1 to 4. Fields after the fifth are ignored.
@@ -142,8 +143,8 @@ Module Map
                 col = 0
             Next
         Catch ex As Exception
-            ' Any failure, such as a missing file, a non-numeric field, fewer lines than the count
-            ' or more than 257 lines, ends the whole application.
+            ' Any failure, such as a missing file, a non-numeric field or more than 257 lines, ends
+            ' the whole application.
             MsgBox("Failed to load animation list" & vbCrLf & ex.ToString)
             End
         End Try

@@ -45,6 +45,15 @@ Public Class AnimTests
         Assert.Equal(2, Map.AnimList(1).num)
         Assert.Equal(3, Map.AnimList(1).f4)
         Assert.Equal(2, f.cbAnimList.Items.Count)
+        ' a key typed in the list leaves an animation chosen, so moving off the list still works
+        Dim box = f.cbAnimList.GetType().GetField("textbox_ctrl", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(f.cbAnimList)
+        Raise(If(box, f.cbAnimList), "OnKeyPress", New KeyPressEventArgs("z"c))
+        Raise(f.cbAnimList, "OnMouseLeave", EventArgs.Empty)
+        Assert.Equal(0, f.cbAnimList.SelectedIndex)
+        ' a first line that counts the entries loads just those
+        File.WriteAllText(Dir & "/anim.lst", "2" & vbCrLf & "0|1|1|1|1" & vbCrLf & "2|3|3|3|3" & vbCrLf)
+        Assert.Equal("", Answer(Sub() Map.LoadAnimLst()))
+        Assert.Equal(1, Map.AnimTot)
     End Sub
 
 End Class

@@ -51,6 +51,11 @@ Public Class EventTests
         Assert.Equal(Map.TransmuteScript, ed.rtb.Text)
         Pump(500)
         Assert.Equal("Character count: " & Len(ed.rtb.Text), ed.p1.Text)
+        ' Enter colours the script again and leaves the caret where it was
+        ed.rtb.Select(3, 0)
+        Raise(ed.rtb, "OnKeyDown", New KeyEventArgs(Keys.Enter))
+        Pump(500)
+        Assert.Equal(3, ed.rtb.SelectionStart)
         ' Find selects the next occurrence
         ed.rtb.SelectionStart = 0
         Answer(Sub() ed.MenuItem2.PerformClick(), "Transmute")

@@ -30,6 +30,10 @@ Public Class FileTests
         Assert.Equal("0|0|1|0|", lines(3 * 25 + 2).Substring(0, 8))
         Assert.Equal(String.Concat(Enumerable.Repeat("0|", 32)), lines(6 * 25 + 1))
         Assert.Equal(Map.TransmuteScript, File.ReadAllText(d & "/cave.trn"))
+        ' Cancel leaves the saved file as it was
+        f.MapMouse("Down", 3, 1)
+        Assert.Equal("", Answer(Sub() f.MenuItem3.PerformClick(), Nothing, "Cancel"))
+        Assert.Equal("0|0|1|0|", File.ReadAllLines(d & "/cave.map")(3 * 25 + 2).Substring(0, 8))
     End Sub
 
     <Fact>
@@ -67,6 +71,17 @@ Public Class FileTests
             Assert.StartsWith("Open map failed", Open(f, d & "/bad.map"))
             Assert.False(Map.bNoEvents)
         Next
+        ' so does a longer file, and the next map opens again
+        File.WriteAllText(d & "/long.map", text & "00000|" & vbCrLf)
+        File.WriteAllText(d & "/long.trn", "")
+        Assert.StartsWith("Open map failed", Open(f, d & "/long.map"))
+        Assert.Equal("", Open(f, d & "/cave.map"))
+        ' Cancel keeps the edited map
+        Pick(f, 7, MouseButtons.Left)
+        Choose(f, f.toolPen, f.rG)
+        f.MapMouse("Down", 0, 0)
+        Assert.Equal("", Answer(Sub() f.MenuItem5.PerformClick(), Nothing, "Cancel"))
+        Assert.Equal("00007", Map.iMap(0, 0).num)
     End Sub
 
     <Fact>
@@ -103,7 +118,8 @@ Public Class FileTests
         f.MapMouse("Down", 3, 3)
         Map.iMap(3, 3).clip = True
         ' The new window's Load runs MainLoop; once it runs, this notes whether the old window is
-        ' gone and makes MainLoop end by an exception, so that Load returns.
+        ' gone and makes MainLoop end by an exception, so that Load returns. The new window's
+        ' Timer1 is stopped, as it would meet the same exception while the message is shown.
         Dim oldGone As Boolean? = Nothing
         Map.bLoading = True
         Dim t As New Timer With {.Interval = 50}
@@ -111,14 +127,16 @@ Public Class FileTests
                                If Map.bLoading OrElse oldGone.HasValue Then Exit Sub
                                oldGone = f.IsDisposed
                                Map.bb_Tile = Nothing
+                               OpenForm(Of Form1)().Timer1.Stop()
                                Map.bNoEvents = True
                            End Sub
         t.Start()
-        f.MenuItem4.PerformClick()
+        Dim said = Answer(Sub() f.MenuItem4.PerformClick())
         t.Dispose()
         Dim fresh = OpenForm(Of Form1)()
         fresh.Dispose()
         Assert.True(oldGone)
+        Assert.StartsWith("Main loop failed", said)
         Assert.Equal("00000", Map.iMap(3, 3).num)
         Assert.False(Map.iMap(3, 3).clip)
     End Sub

@@ -93,8 +93,9 @@ Public Module Harness
     End Function
 
     ' Runs act and answers each modal window it opens: a file dialog and an input box are
-    ' confirmed, the box holding typed, a message box is closed. Returns the messages shown.
-    Public Function Answer(ByVal act As Action, Optional ByVal typed As String = Nothing) As String
+    ' confirmed, or their button press is pressed, the box holding typed, a message box is
+    ' closed. Returns the messages shown.
+    Public Function Answer(ByVal act As Action, Optional ByVal typed As String = Nothing, Optional ByVal press As String = Nothing) As String
         Dim said As String = ""
         Dim t As New Timer With {.Interval = 50}
         AddHandler t.Tick, Sub()
@@ -106,7 +107,7 @@ Public Module Harness
                                        If TypeOf c Is TextBox AndAlso typed IsNot Nothing Then c.Text = typed
                                    Next
                                    For Each c As Control In fm.Controls
-                                       If TypeOf c Is Button AndAlso {"OK", "Save", "Open"}.Contains(c.Text) Then CType(c, Button).PerformClick()
+                                       If TypeOf c Is Button AndAlso If(press Is Nothing, {"OK", "Save", "Open"}.Contains(c.Text), c.Text = press) Then CType(c, Button).PerformClick()
                                    Next
                                    Exit For
                                Next

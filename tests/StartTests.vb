@@ -14,6 +14,10 @@ Public Class StartTests
         ' ground tile 0 is drawn on the map and the minimap
         Assert.Equal(TileColour(0), Pixel(Map.bmpBB, 31 * 32 + 5, 23 * 32 + 5))
         Assert.Equal(TileColour(0), Pixel(Map.bmpMiniMap, 31 * 8 + 2, 23 * 8 + 2))
+        ' a full redraw draws each cell's own tile
+        Map.iMap(1, 1).num = "00034"
+        f.RefreshMap()
+        Assert.Equal(TileColour(34), Pixel(Map.bmpBB, 32 + 5, 32 + 5))
     End Sub
 
 End Class

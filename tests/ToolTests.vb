@@ -15,12 +15,16 @@ Public Class ToolTests
         Assert.Equal("3", f.rnum.Text)
         Assert.Equal(3, Map.rSelected)
         Assert.Equal(TileColour(3, True), Pixel(Map.bmprTileuse, 5, 5))
-        ' scrolled one row down, the view shows the tileset two rows on, and so does the pick
+        ' scrolled one row down, the view shows the tileset one row on, and so does the pick
+        Dim view As New Bitmap(216, 696)
+        Map.gTiles = Graphics.FromImage(view)
         f.VScrollBar1.Value = 32
         Raise(f.VScrollBar1, "OnScroll", New ScrollEventArgs(ScrollEventType.SmallIncrement, 32))
         Assert.Equal(1, Map.tYOff)
+        f.Flip()
+        Assert.Equal(TileColour(32), Pixel(view, 5, 5))
         Pick(f, 0, MouseButtons.Left)
-        Assert.Equal("64", f.lnum.Text)
+        Assert.Equal("32", f.lnum.Text)
     End Sub
 
     <Fact>
