@@ -15,10 +15,10 @@ Partial Public Class Form1
         cbAnimList.Items.Add(AnimTot)
 
         AnimList(AnimTot).num = AnimTot
-        AnimList(AnimTot).f1 = bF1
-        AnimList(AnimTot).f2 = bF2
-        AnimList(AnimTot).f3 = bF3
-        AnimList(AnimTot).f4 = bF4
+        AnimList(AnimTot).f1 = nF1
+        AnimList(AnimTot).f2 = nF2
+        AnimList(AnimTot).f3 = nF3
+        AnimList(AnimTot).f4 = nF4
 
         ' Output mode replaces the whole file; the header is the highest index, so a header of 2
         ' is followed by the lines for 0, 1 and 2.

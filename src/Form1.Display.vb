@@ -145,8 +145,8 @@ Partial Public Class Form1
 
     Sub Flip()
         'init variables
-        Dim src As New Rectangle(0 + Map.Offset, 0, 1024, 768) 'source rectangle for bmpBB
-        Dim dest As New Rectangle(0, 0, 1024, 768) 'dest rectangle for bmpBB
+        Dim dest As New Rectangle(0 + Map.Offset, 0, 1024, 768) 'dest rectangle for bmpBB
+        Dim src As New Rectangle(0, 0, 1024, 768) 'source rectangle for bmpBB
         'select frame for animations
         aFrame += 1
         If aFrame > 3 Then aFrame = 0
@@ -183,7 +183,7 @@ Partial Public Class Form1
             If Map.bGrid Then Map.bb.DrawImage(bmpGrid, 0, 0)
 
             'draw image to backbuffer
-            Map.g.DrawImage(Map.bmpBB, src, dest, GraphicsUnit.Pixel)
+            Map.g.DrawImage(Map.bmpBB, dest, src, GraphicsUnit.Pixel)
             'draw image to backbuffers
             Map.gMiniMap.DrawImage(Map.bmpMiniMap, 0, 0)
             Map.gMiniMap.DrawImage(Map.bmpMiniMap1, 0, 0)
@@ -295,7 +295,7 @@ Partial Public Class Form1
     Sub FindTileMapDim()
         Dim tMax As Integer
         Dim i As Integer
-        Dim count, some As Integer
+        Dim count, tNum As Integer
         Dim Mcount As Integer
         Dim row As Integer
         Dim col As Integer
@@ -311,13 +311,13 @@ Partial Public Class Form1
             ' x = 32, y = 32.
             For i = 0 To col - 1
                 For count = 0 To row - 1
-                    Map.iTile(some).x = count * 32
-                    Map.iTile(some).y = i * 32
-                    Map.iTile(some).Num = some
-                    some = some + 1
+                    Map.iTile(tNum).x = count * 32
+                    Map.iTile(tNum).y = i * 32
+                    Map.iTile(tNum).Num = tNum
+                    tNum = tNum + 1
                 Next
             Next
-            Map.tileCount = some
+            Map.tileCount = tNum
             ' The map is 32 x 24 cells, so iMap_Info must hold at least 768 entries. Cell x
             ' positions include Map.Offset.
             For i = 0 To 23
@@ -403,30 +403,30 @@ Partial Public Class Form1
         Dim row, col As Integer
         'Set Probable Default tile number for Empty tile = 99999
 
-        For col = 0 To 23
-            For row = 0 To 31
-                Map.iMap(row, col).num = "00000"
-                Map.iMap(row, col).clip = False
+        For row = 0 To 23
+            For col = 0 To 31
+                Map.iMap(col, row).num = "00000"
+                Map.iMap(col, row).clip = False
             Next
         Next
 
-        For col = 0 To 23
-            For row = 0 To 31
-                Map.iLayer1(row, col).num = "99999"
+        For row = 0 To 23
+            For col = 0 To 31
+                Map.iLayer1(col, row).num = "99999"
             Next
         Next
 
-        For col = 0 To 23
-            For row = 0 To 31
-                Map.iLayer2(row, col).num = "99999"
+        For row = 0 To 23
+            For col = 0 To 31
+                Map.iLayer2(col, row).num = "99999"
             Next
         Next
 
-        For col = 0 To 23
-            For row = 0 To 31
-                Map.iMapTileset(row, col) = "0"
-                Map.iMapTileset1(row, col) = "0"
-                Map.iMapTileset2(row, col) = "0"
+        For row = 0 To 23
+            For col = 0 To 31
+                Map.iMapTileset(col, row) = "0"
+                Map.iMapTileset1(col, row) = "0"
+                Map.iMapTileset2(col, row) = "0"
             Next
         Next
     End Sub

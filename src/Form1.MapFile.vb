@@ -342,22 +342,22 @@ Partial Public Class Form1
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
         ' Quick slot 1 stores the selected tile and copies the top-left szTile square of
         ' bmplTileUse onto both slot surfaces. Buttons 3 to 5 do the same for slots 2 to 4.
-        Map.bF1 = Map.lSelected
+        Map.nF1 = Map.lSelected
         Map.bbf1.DrawImage(Map.bmplTileUse, 0, 0, New Rectangle(0, 0, szTile, szTile), GraphicsUnit.Pixel)
         Map.F1.DrawImage(Map.bmplTileUse, 0, 0, New Rectangle(0, 0, szTile, szTile), GraphicsUnit.Pixel)
     End Sub
     Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
-        Map.bF2 = Map.lSelected
+        Map.nF2 = Map.lSelected
         Map.bbf2.DrawImage(Map.bmplTileUse, 0, 0, New Rectangle(0, 0, szTile, szTile), GraphicsUnit.Pixel)
         Map.F2.DrawImage(Map.bmplTileUse, 0, 0, New Rectangle(0, 0, szTile, szTile), GraphicsUnit.Pixel)
     End Sub
     Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button4.Click
-        Map.bF3 = Map.lSelected
+        Map.nF3 = Map.lSelected
         Map.bbf3.DrawImage(Map.bmplTileUse, 0, 0, New Rectangle(0, 0, szTile, szTile), GraphicsUnit.Pixel)
         Map.F3.DrawImage(Map.bmplTileUse, 0, 0, New Rectangle(0, 0, szTile, szTile), GraphicsUnit.Pixel)
     End Sub
     Private Sub Button5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button5.Click
-        Map.bF4 = Map.lSelected
+        Map.nF4 = Map.lSelected
         Map.bbf4.DrawImage(Map.bmplTileUse, 0, 0, New Rectangle(0, 0, szTile, szTile), GraphicsUnit.Pixel)
         Map.F4.DrawImage(Map.bmplTileUse, 0, 0, New Rectangle(0, 0, szTile, szTile), GraphicsUnit.Pixel)
     End Sub

@@ -207,10 +207,10 @@ Partial Public Class Form1
         ' Offset is in pixels and is turned into whole tiles; with Offset 64 and szTile 32 this is
         ' 2. CInt rounds halves to even, and a szTile of 0 makes the division infinite so CInt
         ' throws.
-        Dim offsetY As Int32
+        Dim offsetX As Int32
 
-        'reset offsetY
-        offsetY = CInt(CDbl(Offset) / szTile)
+        'reset offsetX
+        offsetX = CInt(CDbl(Offset) / szTile)
 
         'color current // tile cursor
         Dim pColor As Pen
@@ -231,7 +231,7 @@ Partial Public Class Form1
                 mapY = CInt(CDbl(iMap_Info(i).y) / szTile)
 
                 'Ground
-                If bPen Then ButtonClick(e)
+                If bPen Then PenClick(e)
                 ' Pen, clip and eraser also run while the mouse moves; the clip and eraser
                 ' handlers act only when a button is held. Fill runs only on mouse down.
                 If bClip Then ClipClick(e)
@@ -257,8 +257,8 @@ Partial Public Class Form1
             pColor = Pens.Red
         End If
 
-        ' Adding offsetY turns the map column back into a screen column for the cursor.
-        g.DrawRectangle(pColor, ((mapX + offsetY) * szTile), (mapY * szTile), szTile, szTile)
+        ' Adding offsetX turns the map column back into a screen column for the cursor.
+        g.DrawRectangle(pColor, ((mapX + offsetX) * szTile), (mapY * szTile), szTile, szTile)
 
     End Sub
 
@@ -267,10 +267,10 @@ Partial Public Class Form1
     '***************************************************************************************
     Private Sub Form1_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Me.MouseDown
 
-        Dim offsetY As Int32
+        Dim offsetX As Int32
 
-        'reset offsetY
-        offsetY = CInt(CDbl(Offset) / szTile)
+        'reset offsetX
+        offsetX = CInt(CDbl(Offset) / szTile)
 
         'set coord (Map GUI)
         Dim i As Int32
@@ -289,7 +289,7 @@ Partial Public Class Form1
                 If bShowDialog Then Event_ShowDialog()
 
                 'Ground
-                If bPen Then ButtonClick(e)
+                If bPen Then PenClick(e)
                 If bClip Then ClipClick(e)
                 If bErase Then EraserClick(e)
                 If bFill Then FillClick(e)
@@ -306,7 +306,7 @@ Partial Public Class Form1
         lblCoord.Text = "( " & mapX & " , " & mapY & " )"
 
         'draw tile cursor offset
-        g.DrawRectangle(Pens.Red, ((mapX + offsetY) * szTile), (mapY * szTile), szTile, szTile)
+        g.DrawRectangle(Pens.Red, ((mapX + offsetX) * szTile), (mapY * szTile), szTile, szTile)
 
     End Sub
 
@@ -441,7 +441,7 @@ Partial Public Class Form1
     '***************************************************************************************
     ' Pen
     '***************************************************************************************
-    Private Sub ButtonClick(ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub PenClick(ByVal e As System.Windows.Forms.MouseEventArgs)
 
         ' The left button paints the left tile, the right button the right tile, over a
         ' brushSize square from the cell, clipped to the 32 x 24 map.

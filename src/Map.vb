@@ -76,7 +76,7 @@ Module Map
     Public mapName As String
     Public tXOff As Integer
     Public tYOff As Integer
-    Public bF1, bF2, bF3, bF4 As Integer
+    Public nF1, nF2, nF3, nF4 As Integer
     Public bNoEvents As Boolean = False
     Public bDirty As Boolean = False
     Public bTileDirty As Boolean = False

@@ -5,7 +5,7 @@ Public Class AnimTests
         Dim f = Start()
         Pick(f, 34, MouseButtons.Left)
         f.Press(f.Button4)
-        Assert.Equal(34, Map.bF3)
+        Assert.Equal(34, Map.nF3)
         Assert.Equal(TileColour(34), Pixel(Map.bmpF3, 5, 5))
     End Sub
 
