@@ -333,7 +333,7 @@ Partial Public Class Form1
     End Sub
 
     Private Sub pTiles_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles pTiles.MouseMove
-        Dim i, tNum As Integer
+        Dim i As Integer
         vS = VScrollBar1.Value
         hS = HScrollBar1.Value
         For i = 0 To Map.tileCount - 1
@@ -344,8 +344,7 @@ Partial Public Class Form1
                 mY = Map.iTile(i).y + 16
             End If
             If e.X + hS > Map.iTile(i).x AndAlso e.X + hS < Map.iTile(i).x + 32 AndAlso e.Y + vS > Map.iTile(i).y AndAlso e.Y + vS < Map.iTile(i).y + 32 Then
-                tNum = i
-                ToolTip1.SetToolTip(Me.pTiles, tNum)
+                ToolTip1.SetToolTip(Me.pTiles, i)
             End If
         Next
         Map.bTileDirty = True
@@ -361,36 +360,28 @@ Partial Public Class Form1
                     '   if layer 1
                     If rG.Checked = True Then
                         Map.lUse.Clear(Color.Black)
-                        Dim lTileNum As Integer
-                        lTileNum = i
-                        Map.lSelected = CInt(Map.iTile(lTileNum).Num)
-                        lnum.Text = lTileNum
-                        Map.lUse.DrawImage(Map.bmpTiles, New Rectangle(0, 0, 32, 32), New Rectangle(Map.iTile(lTileNum).x, Map.iTile(lTileNum).y, 32, 32), GraphicsUnit.Pixel)
+                        Map.lSelected = CInt(Map.iTile(i).Num)
+                        lnum.Text = i
+                        Map.lUse.DrawImage(Map.bmpTiles, New Rectangle(0, 0, 32, 32), New Rectangle(Map.iTile(i).x, Map.iTile(i).y, 32, 32), GraphicsUnit.Pixel)
                     Else
-                        Dim lTileNum As Integer
-                        lTileNum = i
-                        Map.lSelected = CInt(Map.iTile(lTileNum).Num)
-                        lnum.Text = lTileNum
+                        Map.lSelected = CInt(Map.iTile(i).Num)
+                        lnum.Text = i
                         Map.lUse.Clear(Color.FromArgb(1, 0, 0, 0))
-                        Map.lUse.DrawImage(Map.bmpTilesT, New Rectangle(0, 0, 32, 32), New Rectangle(Map.iTile(lTileNum).x, Map.iTile(lTileNum).y, 32, 32), GraphicsUnit.Pixel)
+                        Map.lUse.DrawImage(Map.bmpTilesT, New Rectangle(0, 0, 32, 32), New Rectangle(Map.iTile(i).x, Map.iTile(i).y, 32, 32), GraphicsUnit.Pixel)
                     End If
                 End If
                 If e.Button = Windows.Forms.MouseButtons.Right Then
                     '   if layer 1
                     If rG.Checked = True Then
-                        Dim rTileNum As Integer
-                        rTileNum = i
-                        Map.rSelected = CInt(Map.iTile(rTileNum).Num)
-                        rnum.Text = rTileNum
+                        Map.rSelected = CInt(Map.iTile(i).Num)
+                        rnum.Text = i
                         Map.rUse.Clear(Color.Black)
-                        Map.rUse.DrawImage(Map.bmpTiles, New Rectangle(0, 0, 32, 32), New Rectangle(Map.iTile(rTileNum).x, Map.iTile(rTileNum).y, 32, 32), GraphicsUnit.Pixel)
+                        Map.rUse.DrawImage(Map.bmpTiles, New Rectangle(0, 0, 32, 32), New Rectangle(Map.iTile(i).x, Map.iTile(i).y, 32, 32), GraphicsUnit.Pixel)
                     Else
-                        Dim rTileNum As Integer
-                        rTileNum = i
-                        Map.rSelected = CInt(Map.iTile(rTileNum).Num)
-                        rnum.Text = rTileNum
+                        Map.rSelected = CInt(Map.iTile(i).Num)
+                        rnum.Text = i
                         Map.rUse.Clear(Color.FromArgb(1, 0, 0, 0))
-                        Map.rUse.DrawImage(Map.bmpTilesT, New Rectangle(0, 0, 32, 32), New Rectangle(Map.iTile(rTileNum).x, Map.iTile(rTileNum).y, 32, 32), GraphicsUnit.Pixel)
+                        Map.rUse.DrawImage(Map.bmpTilesT, New Rectangle(0, 0, 32, 32), New Rectangle(Map.iTile(i).x, Map.iTile(i).y, 32, 32), GraphicsUnit.Pixel)
                     End If
                 End If
             End If

@@ -210,7 +210,7 @@ Partial Public Class Form1
         Dim offsetX As Int32
 
         'reset offsetX
-        offsetX = CInt(CDbl(Offset) / szTile)
+        offsetX = CInt(Offset / szTile)
 
         'color current // tile cursor
         Dim pColor As Pen
@@ -225,10 +225,10 @@ Partial Public Class Form1
             If e.X > iMap_Info(i).x AndAlso e.X < iMap_Info(i).x + szTile AndAlso e.Y > iMap_Info(i).y AndAlso e.Y < iMap_Info(i).y + szTile Then
 
                 'set coordinates
-                mapX = CInt(CDbl(iMap_Info(i).x) / szTile - CDbl(Offset) / szTile)
+                mapX = CInt(iMap_Info(i).x / szTile - Offset / szTile)
                 ' mapX subtracts the horizontal offset in tiles, while mapY has no offset; with x
                 ' 160, szTile 32 and Offset 64, mapX is 5 - 2 = 3.
-                mapY = CInt(CDbl(iMap_Info(i).y) / szTile)
+                mapY = CInt(iMap_Info(i).y / szTile)
 
                 'Ground
                 If bPen Then PenClick(e)
@@ -270,7 +270,7 @@ Partial Public Class Form1
         Dim offsetX As Int32
 
         'reset offsetX
-        offsetX = CInt(CDbl(Offset) / szTile)
+        offsetX = CInt(Offset / szTile)
 
         'set coord (Map GUI)
         Dim i As Int32
@@ -279,8 +279,8 @@ Partial Public Class Form1
             If e.X > iMap_Info(i).x AndAlso e.X < iMap_Info(i).x + szTile AndAlso e.Y > iMap_Info(i).y AndAlso e.Y < iMap_Info(i).y + szTile Then
 
                 'set coordinates
-                mapX = CInt(CDbl(iMap_Info(i).x) / szTile - CDbl(Offset) / szTile)
-                mapY = CInt(CDbl(iMap_Info(i).y) / szTile)
+                mapX = CInt(iMap_Info(i).x / szTile - Offset / szTile)
+                mapY = CInt(iMap_Info(i).y / szTile)
 
                 'do events
                 If bLoadmap Then Event_Loadmap()
