@@ -292,22 +292,29 @@ Partial Public Class Form1
             Next i
             n = 8
             pb.Visible = True : pb.Maximum = 825
+            ' Cells are drawn through the spare tile BTile, so the left tile the pen draws from
+            ' (bmplTileUse) stays as it was picked.
             For jj = 0 To 23
                 For c = 0 To 31
-                    Map.lUse.DrawImage(Map.bmpTiles, New Rectangle(0, 0, 32, 32), New Rectangle(Map.iTile(Map.iMap(c, jj).num).x, Map.iTile(Map.iMap(c, jj).num).y, 32, 32), GraphicsUnit.Pixel)
-                    Map.bb.DrawImage(Map.bmplTileUse, c * 32, jj * 32, New Rectangle(0, 0, 32, 32), GraphicsUnit.Pixel)
-                    ' The minimap places cells 8 px apart, so the 32 by 24 grid spans 256 by 192.
-                    Map.bMM.DrawImage(Map.bmplTileUse, c * 8, jj * 8, New Rectangle(0, 0, 32, 32), GraphicsUnit.Pixel)
-                    ' An upper-layer cell whose num is "99999" is not drawn.
-                    If Map.iLayer1(c, jj).num <> "99999" Then
-                        Map.lUse.DrawImage(Map.bmpTilesT, New Rectangle(0, 0, 32, 32), New Rectangle(Map.iTile(Map.iLayer1(c, jj).num).x, Map.iTile(Map.iLayer1(c, jj).num).y, 32, 32), GraphicsUnit.Pixel)
-                        Map.bb.DrawImage(Map.bmplTileUse, c * 32, jj * 32, New Rectangle(0, 0, 32, 32), GraphicsUnit.Pixel)
-                        Map.bMM1.DrawImage(Map.bmplTileUse, c * 8, jj * 8, New Rectangle(0, 0, 32, 32), GraphicsUnit.Pixel)
+                    ' A cell holding an "A" label kept it through the load, and keeps its picture.
+                    If Mid(Map.iMap(c, jj).num, 1, 1) <> "A" Then
+                        Map.BTile.DrawImage(Map.bmpTiles, New Rectangle(0, 0, 32, 32), New Rectangle(Map.iTile(Map.iMap(c, jj).num).x, Map.iTile(Map.iMap(c, jj).num).y, 32, 32), GraphicsUnit.Pixel)
+                        Map.bb.DrawImage(Map.bmpBTile, c * 32, jj * 32, New Rectangle(0, 0, 32, 32), GraphicsUnit.Pixel)
+                        ' The minimap places cells 8 px apart, so the 32 by 24 grid spans 256 by 192.
+                        Map.bMM.DrawImage(Map.bmpBTile, c * 8, jj * 8, New Rectangle(0, 0, 32, 32), GraphicsUnit.Pixel)
+                    Else
+                        Map.BTile.DrawImage(Map.bmpBB, New Rectangle(0, 0, 32, 32), New Rectangle(c * 32, jj * 32, 32, 32), GraphicsUnit.Pixel)
                     End If
-                    If Map.iLayer2(c, jj).num <> "99999" Then
-                        Map.lUse.DrawImage(Map.bmpTilesT, New Rectangle(0, 0, 32, 32), New Rectangle(Map.iTile(Map.iLayer2(c, jj).num).x, Map.iTile(Map.iLayer2(c, jj).num).y, 32, 32), GraphicsUnit.Pixel)
-                        Map.bb.DrawImage(Map.bmplTileUse, c * 32, jj * 32, New Rectangle(0, 0, 32, 32), GraphicsUnit.Pixel)
-                        Map.bMM2.DrawImage(Map.bmplTileUse, c * 8, jj * 8, New Rectangle(0, 0, 32, 32), GraphicsUnit.Pixel)
+                    ' An upper-layer cell whose num is "99999" or an "A" label is not drawn.
+                    If Map.iLayer1(c, jj).num <> "99999" AndAlso Mid(Map.iLayer1(c, jj).num, 1, 1) <> "A" Then
+                        Map.BTile.DrawImage(Map.bmpTilesT, New Rectangle(0, 0, 32, 32), New Rectangle(Map.iTile(Map.iLayer1(c, jj).num).x, Map.iTile(Map.iLayer1(c, jj).num).y, 32, 32), GraphicsUnit.Pixel)
+                        Map.bb.DrawImage(Map.bmpBTile, c * 32, jj * 32, New Rectangle(0, 0, 32, 32), GraphicsUnit.Pixel)
+                        Map.bMM1.DrawImage(Map.bmpBTile, c * 8, jj * 8, New Rectangle(0, 0, 32, 32), GraphicsUnit.Pixel)
+                    End If
+                    If Map.iLayer2(c, jj).num <> "99999" AndAlso Mid(Map.iLayer2(c, jj).num, 1, 1) <> "A" Then
+                        Map.BTile.DrawImage(Map.bmpTilesT, New Rectangle(0, 0, 32, 32), New Rectangle(Map.iTile(Map.iLayer2(c, jj).num).x, Map.iTile(Map.iLayer2(c, jj).num).y, 32, 32), GraphicsUnit.Pixel)
+                        Map.bb.DrawImage(Map.bmpBTile, c * 32, jj * 32, New Rectangle(0, 0, 32, 32), GraphicsUnit.Pixel)
+                        Map.bMM2.DrawImage(Map.bmpBTile, c * 8, jj * 8, New Rectangle(0, 0, 32, 32), GraphicsUnit.Pixel)
                     End If
                     pb.Value = i1
                     i1 += 1

@@ -230,6 +230,7 @@ Partial Public Class Form1
         '
         'cbTileset
         '
+        Me.cbTileset.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.cbTileset.Location = New System.Drawing.Point(64, 24)
         Me.cbTileset.Name = "cbTileset"
         Me.cbTileset.Size = New System.Drawing.Size(176, 21)

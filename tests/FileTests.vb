@@ -72,31 +72,39 @@ Public Class FileTests
             Assert.False(Map.bNoEvents)
         Next
         ' so does a longer file, and the next map opens again
+        Pick(f, 7, MouseButtons.Left)
         File.WriteAllText(d & "/long.map", text & "00000|" & vbCrLf)
         File.WriteAllText(d & "/long.trn", "")
         Assert.StartsWith("Open map failed", Open(f, d & "/long.map"))
         Assert.Equal("", Open(f, d & "/cave.map"))
-        ' Cancel keeps the edited map
-        Pick(f, 7, MouseButtons.Left)
+        ' the pen paints the left tile picked before the Open; Cancel keeps the edited map
         Choose(f, f.toolPen, f.rG)
         f.MapMouse("Down", 0, 0)
+        Assert.Equal(TileColour(7), Pixel(Map.bmpBB, 5, 5))
         Assert.Equal("", Answer(Sub() f.MenuItem5.PerformClick(), Nothing, "Cancel"))
         Assert.Equal("00007", Map.iMap(0, 0).num)
     End Sub
 
     <Fact>
     Public Sub SaveOpenSaveIsByteIdenticalAndEventsKeepTheScriptWellFormed()
-        Dim f = Start()
+        Dim f = Start("1" & vbCrLf & "0|0|0|0|0" & vbCrLf & "1|7|7|7|7" & vbCrLf)
         Dim d = TempDir()
         Pick(f, 34, MouseButtons.Left)
         Choose(f, f.toolPen, f.r2)
         f.MapMouse("Down", 4, 4)
+        ' an animation cell keeps its "A" label through Save and Open
+        f.cbAnimList.SelectedIndex = 1
+        Raise(f.pAnim, "OnMouseDown", New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0))
+        Choose(f, f.rG)
+        f.MapMouse("Down", 15, 15)
         Map.TransmuteScript = "<Transmute>" & vbCrLf & "/* note */" & vbCrLf & "</Transmute>"
         f.tMapName.Text = "Cave"
         Save(f, d & "/one")
         f.tMapName.Text = "Other"
         Map.TransmuteScript = ""
-        Open(f, d & "/one.map")
+        Assert.Equal("", Open(f, d & "/one.map"))
+        Assert.Equal("Cave", f.tMapName.Text)
+        Assert.Equal("A0001", Map.iMap(15, 15).num)
         Save(f, d & "/two")
         Assert.Equal(File.ReadAllBytes(d & "/one.map"), File.ReadAllBytes(d & "/two.map"))
         Assert.Equal(File.ReadAllBytes(d & "/one.trn"), File.ReadAllBytes(d & "/two.trn"))

@@ -46,6 +46,9 @@ Public Class ToolTests
         f.cbTileset.SelectedIndex = 1
         Assert.Equal(Color.Red.ToArgb(), Pixel(Map.bmpTiles, 5, 5))
         Assert.Equal(Color.Blue.ToArgb(), Pixel(Map.bmpTilesT, 5, 5))
+        ' a key typed in the box leaves the tileset chosen, and the pen records it
+        Dim box = f.cbTileset.GetType().GetField("textbox_ctrl", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(f.cbTileset)
+        Raise(If(box, f.cbTileset), "OnKeyPress", New KeyPressEventArgs("z"c))
         Choose(f, f.toolPen, f.rG)
         f.MapMouse("Down", 1, 1)
         Assert.Equal(1, Map.iMapTileset(1, 1))
